@@ -532,6 +532,7 @@ savePIN()
 End Sub
 Sub savePIN()
 	TopMost = 0
+	pasForm.pressedCancel = 0
 	pasForm.ShowDialog()
 	If pasForm.pressedCancel = True Then
 		savepinresult = 0
@@ -832,6 +833,7 @@ Private Sub TextBox4_TextChanged(sender As Object, e As EventArgs) Handles TextB
 						ListBox2.SelectedIndex = findtokens - 1
 					Catch ex As Exception
 					End Try
+					Exit For
 				End If
 			Next
 			findtokens = 0
