@@ -103,6 +103,10 @@ My.Computer.Clipboard.Clear()
 End If
 End Sub
 Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+'Mono raises Load again from inside it when app_setting.ini turns ShowInTaskbar off: that inner one is skipped.
+Static loading As Boolean
+If loading Then Exit Sub
+loading = True
 Me.Text = "Talbetor - Password Manager Lite"
 ToolStripStatusLabel1.Text = "v" & Me.ProductVersion
 Label4.Left = Label14.Left + Label14.Width + 5
@@ -132,6 +136,7 @@ load_app_settings_from_ini()
 PictureBox1.Enabled = 1
 PictureBox2.Enabled = 1
 PictureBox3.Enabled = 1
+loading = False
 End Sub
 Public Function check_if_backup_is_equal_to_normal_file() As Boolean
 Dim uFile As System.IO.FileInfo = My.Computer.FileSystem.GetFileInfo(Application.StartupPath & "\" & "crPW.txt")
@@ -730,6 +735,7 @@ Private Function load_app_settings_from_ini() As Boolean
 							End Select
 
 						Case 7
+							StartPosition = FormStartPosition.Manual
 							Select Case CInt(line)
 								Case < 0
 									'center form, case -1

@@ -12,7 +12,7 @@ Public Class UpdateClass
             If newVersion > My.Application.Info.Version Then
                 If MessageBox.Show("A new version (v" & newVersion.ToString & ") is available." & vbNewLine & "Do you want to download and install it?", "Password Manager Lite - Update", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = DialogResult.Yes Then
                     client.DownloadFile(updateUrl & "PMLite_setup.exe", Application.StartupPath & "\" & "PMLite_setup.exe")
-                    System.Diagnostics.Process.Start("explorer.exe", Application.StartupPath & "\" & "PMLite_setup.exe")
+                    System.Diagnostics.Process.Start("explorer.exe", """" & Application.StartupPath & "\" & "PMLite_setup.exe" & """")
                 End If
             End If
         Catch ex As Exception

@@ -77,7 +77,9 @@ Module Driver
     ''' </summary>
     Function MainWindow() As PasswordManagerLite.Form1
         Dim form = PasswordManagerLite.My.MyProject.Forms.Form1
-        If Not form.Visible Then
+        If StartMessages IsNot Nothing Then
+            form.Show()
+        Else
             CleanProgramFiles()
             Threading.Thread.CurrentPrincipal = New Security.Principal.WindowsPrincipal(Security.Principal.WindowsIdentity.GetCurrent())
             Answer()
