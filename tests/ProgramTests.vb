@@ -8,7 +8,8 @@ Public Class ProgramTests
         Public ReadOnly Folder As String = IO.Path.Combine(IO.Path.GetTempPath(), "pml-tests-" & Guid.NewGuid().ToString("N"))
         Public ReadOnly Process As Process
 
-        Sub New(Optional settings As String() = Nothing)
+        ''' <summary>Starts the program with the given app_setting.ini lines; asNobody starts it as a user who is not Administrator.</summary>
+        Sub New(Optional settings As String() = Nothing, Optional asNobody As Boolean = False)
             IO.Directory.CreateDirectory(Folder)
             For Each file In IO.Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory, "PasswordManagerLite.exe*").Concat(IO.Directory.GetFiles(AppDomain.CurrentDomain.BaseDirectory, "System.*.dll"))
                 IO.File.Copy(file, IO.Path.Combine(Folder, IO.Path.GetFileName(file)))
@@ -19,6 +20,16 @@ Public Class ProgramTests
             If settings IsNot Nothing Then IO.File.WriteAllLines(IO.Path.Combine(Folder, "app_setting.ini"), settings)
             Dim start As New ProcessStartInfo("mono", "PasswordManagerLite.exe") With {.WorkingDirectory = Folder, .UseShellExecute = False}
             start.EnvironmentVariables("MONO_IOMAP") = "all"
+            If asNobody Then
+                start = New ProcessStartInfo("setpriv", "--reuid=nobody --regid=nogroup --clear-groups mono PasswordManagerLite.exe") With {.WorkingDirectory = Folder, .UseShellExecute = False}
+                start.EnvironmentVariables("HOME") = Folder
+                ' The display's key, readable by that user.
+                Dim displayKey = Environment.GetEnvironmentVariable("XAUTHORITY")
+                If displayKey IsNot Nothing Then
+                    IO.File.WriteAllBytes(IO.Path.Combine(Folder, "Xauthority"), IO.File.ReadAllBytes(displayKey))
+                    start.EnvironmentVariables("XAUTHORITY") = IO.Path.Combine(Folder, "Xauthority")
+                End If
+            End If
             Process = Diagnostics.Process.Start(start)
         End Sub
 
@@ -62,6 +73,11 @@ Public Class ProgramTests
         Threading.Thread.Sleep(300)
     End Sub
 
+    Private Shared Sub PressKey(window As (Id As String, Bounds As Rectangle), key As String)
+        Xdotool("windowfocus " & window.Id)
+        Xdotool("key " & key)
+    End Sub
+
     Private Shared Sub TypeText(text As String)
         Xdotool("type " & text)
         Threading.Thread.Sleep(200)
@@ -79,6 +95,16 @@ Public Class ProgramTests
                  Application.DoEvents()
                  body()
              End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Start_NotAsAdministratorSaysSoAndEnds()
+        WithTheDisplay(Sub()
+                           Using program As New RunningProgram(asNobody:=True)
+                               PressKey(FindWindow("Please Run as Administrator!"), "Return")
+                               Assert.True(program.Process.WaitForExit(20000))
+                           End Using
+                       End Sub)
     End Sub
 
     <Fact>
@@ -106,16 +132,14 @@ Public Class ProgramTests
                                Next
                                ClickAt(main, MainSize, 121, 206)
                                ClickAt(main, MainSize, 293, 10)
-                               FindWindow("Save changes\?")
-                               Xdotool("key y")
+                               PressKey(FindWindow("Save changes\?"), "y")
                                Dim pinDialog = FindWindow("^Password Manager Lite$")
                                ClickAt(pinDialog, PinSize, 135, 309)
                                TypeText("1234")
                                ClickAt(pinDialog, PinSize, 135, 345)
                                TypeText("1234")
                                ClickAt(pinDialog, PinSize, 84, 403)
-                               FindWindow("Save to file")
-                               Xdotool("key Return")
+                               PressKey(FindWindow("Save to file"), "Return")
                                Assert.True(program.Process.WaitForExit(20000))
                                Assert.Single(program.FileLines("crPW.txt"))
                                Assert.True(IO.File.Exists(IO.Path.Combine(program.Folder, "key.sec")))
