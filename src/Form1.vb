@@ -735,6 +735,7 @@ Private Function load_app_settings_from_ini() As Boolean
 							End Select
 
 						Case 7
+							'the position read here stays: Mono centres a CenterScreen window after Load
 							StartPosition = FormStartPosition.Manual
 							Select Case CInt(line)
 								Case < 0
