@@ -77,9 +77,7 @@ Module Driver
     ''' </summary>
     Function MainWindow() As PasswordManagerLite.Form1
         Dim form = PasswordManagerLite.My.MyProject.Forms.Form1
-        If StartMessages IsNot Nothing Then
-            form.Show()
-        Else
+        If StartMessages Is Nothing Then
             CleanProgramFiles()
             Threading.Thread.CurrentPrincipal = New Security.Principal.WindowsPrincipal(Security.Principal.WindowsIdentity.GetCurrent())
             Answer()
@@ -87,6 +85,7 @@ Module Driver
             StartBackupMenu = form.RestoreBackupToolStripMenuItem.Text
             StartMessages = Seen.ToArray()
         End If
+        form.Show()
         form.ListBox1.Items.Clear()
         form.ListBox2.Items.Clear()
         form.TextBox1.Text = ""

@@ -18,10 +18,9 @@ Public Class ProgramTests
             Dim config = IO.Path.Combine(Folder, "PasswordManagerLite.exe.config")
             IO.File.WriteAllText(config, IO.File.ReadAllText(config).Replace("localhost:8765", "localhost:8767"))
             If settings IsNot Nothing Then IO.File.WriteAllLines(IO.Path.Combine(Folder, "app_setting.ini"), settings)
-            Dim start As New ProcessStartInfo("mono", "PasswordManagerLite.exe") With {.WorkingDirectory = Folder, .UseShellExecute = False}
+            Dim start As New ProcessStartInfo(If(asNobody, "setpriv", "mono"), If(asNobody, "--reuid=nobody --regid=nogroup --clear-groups mono ", "") & "PasswordManagerLite.exe") With {.WorkingDirectory = Folder, .UseShellExecute = False}
             start.EnvironmentVariables("MONO_IOMAP") = "all"
             If asNobody Then
-                start = New ProcessStartInfo("setpriv", "--reuid=nobody --regid=nogroup --clear-groups mono PasswordManagerLite.exe") With {.WorkingDirectory = Folder, .UseShellExecute = False}
                 start.EnvironmentVariables("HOME") = Folder
                 ' The display's key, readable by that user.
                 Dim displayKey = Environment.GetEnvironmentVariable("XAUTHORITY")
@@ -58,7 +57,7 @@ Public Class ProgramTests
                 Function(id)
                     Dim numbers = Text.RegularExpressions.Regex.Matches(Xdotool("getwindowgeometry " & id), "\d+").Cast(Of Text.RegularExpressions.Match)().Select(Function(m) CInt(m.Value)).ToArray()
                     Return (id, New Rectangle(numbers(1), numbers(2), numbers(4), numbers(5)))
-                End Function).Where(Function(w) w.Item2.Height > 60).OrderByDescending(Function(w) w.Item2.Height)
+                End Function).Where(Function(w) w.Item2.Height > 60).OrderByDescending(Function(w) w.Item2.Height).ToArray()
             If windows.Any() Then Return windows.First()
             Threading.Thread.Sleep(200)
         Next
