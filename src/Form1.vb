@@ -100,13 +100,15 @@ End Sub
 Sub DoEraseClipboard()
 If eraseClipboard = True Then
 My.Computer.Clipboard.Clear()
+'under Mono the clipboard is taken when messages are next handled, before the End that follows
+Application.DoEvents()
 End If
 End Sub
 Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-'Mono raises Load again from inside it when app_setting.ini turns ShowInTaskbar off: that inner one is skipped.
-Static loading As Boolean
-If loading Then Exit Sub
-loading = True
+'Mono raises Load again whenever ShowInTaskbar changes (from app_setting.ini or the Options menu): the start runs once.
+Static started As Boolean
+If started Then Exit Sub
+started = True
 Me.Text = "Talbetor - Password Manager Lite"
 ToolStripStatusLabel1.Text = "v" & Me.ProductVersion
 Label4.Left = Label14.Left + Label14.Width + 5
@@ -136,7 +138,6 @@ load_app_settings_from_ini()
 PictureBox1.Enabled = 1
 PictureBox2.Enabled = 1
 PictureBox3.Enabled = 1
-loading = False
 End Sub
 Public Function check_if_backup_is_equal_to_normal_file() As Boolean
 Dim uFile As System.IO.FileInfo = My.Computer.FileSystem.GetFileInfo(Application.StartupPath & "\" & "crPW.txt")

@@ -44,8 +44,9 @@ Public Class PForm
 
     ''' <summary>
     ''' OK needs both boxes filled and equal. On a match the code goes to Form1.vpin, both boxes are
-    ''' cleared, and the form is hidden rather than closed, so the same instance and its key and
-    ''' mode choices survive for the next Show.
+    ''' cleared, and the form is closed, which ends its ShowDialog and leaves Form1 enabled; a closed
+    ''' dialog is only hidden, so the same instance and its key and mode choices survive for the next
+    ''' ShowDialog.
     ''' </summary>
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         If TextBox1.Text = "" Or TextBox2.Text = "" Then
@@ -56,7 +57,7 @@ Public Class PForm
             Form1.vpin = TextBox1.Text
             TextBox1.Text = ""
             TextBox2.Text = ""
-            Me.Hide()
+            Me.Close()
             Form1.TopMost = True
             ' savepinresult is set only after vpin is stored, so a true result always has the new
             ' code in place.
@@ -74,7 +75,7 @@ Public Class PForm
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         pressedCancel = True
         Form1.savepinresult = False
-        Me.Hide()
+        Me.Close()
         Form1.TopMost = True
     End Sub
 
@@ -198,10 +199,12 @@ Public Class PForm
     ''' <summary>
     ''' The dialog opens beside Form1, on the side with more room on the primary screen. For
     ''' example, on a 1920-wide screen the threshold is 910, so with Form1.Left at 1000 the dialog
-    ''' goes to its left with a 10 pixel gap. Load runs only on the first Show, and later shows of
-    ''' the hidden form keep its last position.
+    ''' goes to its left with a 10 pixel gap. Under Mono, Load runs again at each ShowDialog, so the
+    ''' dialog opens beside Form1 each time.
     ''' </summary>
     Private Sub PForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        ' The place set here stays: Mono centres a CenterScreen form after Load.
+        StartPosition = FormStartPosition.Manual
         If Form1.Left > Screen.PrimaryScreen.Bounds.Width / 2 - 50 Then
             Me.Left = Form1.Left - Me.Width - 10
         Else
@@ -451,7 +454,7 @@ Public Class PForm
     Private Sub Label16_Click(sender As Object, e As EventArgs) Handles Label16.Click
         pressedCancel = True
         Form1.savepinresult = False
-        Me.Hide()
+        Me.Close()
         Form1.TopMost = True
     End Sub
 End Class

@@ -21,10 +21,16 @@ Module Driver
     Private Function StartUiThread() As Threading.Thread
         Environment.SetEnvironmentVariable("PATH", StubsFolder & IO.Path.PathSeparator & Environment.GetEnvironmentVariable("PATH"))
         Environment.SetEnvironmentVariable("EXPLORER_LOG", ExplorerLog)
+        ' The jobs run inside a message loop, as the program's handlers do: a modal dialog then has
+        ' the active window as its owner, as in the program.
         Dim thread As New Threading.Thread(Sub()
-                                               For Each job In work.GetConsumingEnumerable()
-                                                   job()
-                                               Next
+                                               Dim poll As New Timer With {.Interval = 20}
+                                               AddHandler poll.Tick, Sub()
+                                                                         Dim job As Action = Nothing
+                                                                         If work.TryTake(job) Then job()
+                                                                     End Sub
+                                               poll.Start()
+                                               Application.Run()
                                            End Sub)
         thread.IsBackground = True
         thread.SetApartmentState(Threading.ApartmentState.STA)
@@ -96,10 +102,12 @@ Module Driver
         Return form
     End Function
 
-    ''' <summary>Runs the start of the main window again, as the next start of the program does.</summary>
-    Sub Restart(form As PasswordManagerLite.Form1)
-        GetType(PasswordManagerLite.Form1).GetMethod("Form1_Load", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {form, EventArgs.Empty})
-    End Sub
+    ''' <summary>The next start of the program: the main window made anew as the default instance, and shown.</summary>
+    Function Restart() As PasswordManagerLite.Form1
+        PasswordManagerLite.My.MyProject.Forms.Form1 = Nothing
+        PasswordManagerLite.My.MyProject.Forms.Form1.Show()
+        Return PasswordManagerLite.My.MyProject.Forms.Form1
+    End Function
 
     ''' <summary>Adds an entry as a user does: the three fields, then ADD.</summary>
     Sub AddEntry(form As PasswordManagerLite.Form1, website As String, email As String, password As String)

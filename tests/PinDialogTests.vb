@@ -1,5 +1,29 @@
-''' <summary>The PIN dialog's own rules: key colour, PIN length counters.</summary>
+''' <summary>The PIN dialog's own rules: its place, how it ends, key colour, PIN length counters.</summary>
 Public Class PinDialogTests
+    <Fact>
+    Public Sub Dialog_OpensBesideTheMainWindowAndLeavesItEnabledHoweverItEnds()
+        OnUi(Sub()
+                 Dim form = MainWindow()
+                 AddEntry(form, "a.example.com", "a@example.com", "first")
+                 form.Left = 0
+                 Answer("PIN-Cancel")
+                 form.SaveToolStripMenuItem.PerformClick()
+                 Assert.True(form.Enabled)
+                 Assert.Equal(New Point(form.Right + 10, form.Top), form.pasForm.Location)
+
+                 form.Left = Screen.PrimaryScreen.Bounds.Width \ 2
+                 Answer("PIN-X")
+                 form.SaveToolStripMenuItem.PerformClick()
+                 Assert.True(form.Enabled)
+                 Assert.Equal(New Point(form.Left - 10 - form.pasForm.Width, form.Top), form.pasForm.Location)
+
+                 Answer("PIN:1234", "OK")
+                 form.SaveToolStripMenuItem.PerformClick()
+                 Assert.Equal({"Saved! " & vbNewLine & "(using: AES-ECB)"}, Seen)
+                 Assert.True(form.Enabled)
+             End Sub)
+    End Sub
+
     <Fact>
     Public Sub KeyColour_EachSwatchSetsItsColourAndIsTheOnlyOneHighlighted()
         OnUi(Sub()

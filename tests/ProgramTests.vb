@@ -72,6 +72,16 @@ Public Class ProgramTests
         Threading.Thread.Sleep(300)
     End Sub
 
+    ''' <summary>Puts text on the clipboard from another program, or, given none, reads what the clipboard holds.</summary>
+    Private Shared Function Xclip(Optional text As String = Nothing) As String
+        Dim run = Process.Start(New ProcessStartInfo("xclip", If(text Is Nothing, "-o ", "") & "-selection clipboard") With {.UseShellExecute = False, .RedirectStandardInput = True, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        run.StandardInput.Write(text)
+        run.StandardInput.Close()
+        Dim output = If(text Is Nothing, run.StandardOutput.ReadToEnd(), "")
+        run.WaitForExit()
+        Return output
+    End Function
+
     Private Shared Sub PressKey(window As (Id As String, Bounds As Rectangle), key As String)
         Xdotool("windowfocus " & window.Id)
         Xdotool("key " & key)
@@ -107,15 +117,20 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
-    Public Sub Settings_AreReadBackAtStartAndWrittenOnExit()
+    Public Sub Settings_AreReadBackAtStartAndWrittenOnExitThatClearsTheClipboard()
         WithTheDisplay(Sub()
                            Dim settings = {"False", "True", "False", "False", "False", "False", "40", "50"}
                            Using program As New RunningProgram(settings)
                                Dim main = FindWindow(MainTitle)
                                Assert.Equal(New Point(40, 50), main.Bounds.Location)
-                               ClickAt(main, MainSize, 293, 10)
+                               Xclip("copied elsewhere")
+                               Assert.Equal("copied elsewhere", Xclip())
+                               ' File > Exit
+                               ClickAt(main, MainSize, 24, 11)
+                               ClickAt(main, MainSize, 43, 158)
                                Assert.True(program.Process.WaitForExit(20000))
                                Assert.Equal(settings, program.FileLines("app_setting.ini"))
+                               Assert.Equal("", Xclip())
                            End Using
                        End Sub)
     End Sub

@@ -23,17 +23,17 @@ Public Class UpdateTests
     <Fact>
     Public Sub Update_ANewerVersionIsDownloadedAndStartedAndRemovedAtTheNextStart()
         OnUi(Sub()
-                 Dim form = MainWindow()
+                 MainWindow()
                  Using server = ServeUpdate("99.0.0.0")
                      Answer("Yes")
-                     Restart(form)
+                     Restart()
                  End Using
                  Assert.StartsWith("A new version (v99.0.0.0) is available.", Seen.Single())
                  Assert.Equal("installation package", IO.File.ReadAllText(StartupFile("PMLite_setup.exe")))
                  Assert.Equal(StartupFile("PMLite_setup.exe"), ExplorerCalls().Single().Replace("\", "/"))
 
                  Answer()
-                 Restart(form)
+                 Restart()
                  Assert.Empty(Seen)
                  Assert.False(IO.File.Exists(StartupFile("PMLite_setup.exe")))
              End Sub)
@@ -45,10 +45,24 @@ Public Class UpdateTests
                  Dim form = MainWindow()
                  Using server = ServeUpdate(form.ProductVersion)
                      Answer()
-                     Restart(form)
+                     Restart()
                  End Using
                  Assert.Empty(Seen)
                  Assert.False(IO.File.Exists(StartupFile("PMLite_setup.exe")))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Update_IsNotAskedAgainWhenShowInTaskbarChangesAtRunTime()
+        OnUi(Sub()
+                 Dim form = MainWindow()
+                 Using server = ServeUpdate("99.0.0.0")
+                     Answer()
+                     form.WindowToolStripMenuItem.PerformClick()
+                     form.WindowToolStripMenuItem.PerformClick()
+                     Application.DoEvents()
+                 End Using
+                 Assert.Empty(Seen)
              End Sub)
     End Sub
 End Class
