@@ -75,6 +75,9 @@ End Sub
 Sub closeapp()
 
 If timetoclose Then
+'auto-close lets its own close through, and ends without asking to save: changes can't be saved with Auto-Close on
+checkclosingBol = 1
+usersaved = True
 Me.Close()
 End If
 
@@ -86,6 +89,11 @@ End
 Else
 If MessageBox.Show("Save changes before exit?", "Password Manager Lite - Save changes?", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
 savePIN()
+'a cancelled or failed save keeps the program open with its entries
+If usersaved = False Then
+checkclosingBol = 0
+Exit Sub
+End If
 DoEraseClipboard()
 save_app_settings_to_ini()
 End
@@ -146,7 +154,7 @@ If Not My.Computer.FileSystem.FileExists(Application.StartupPath & "\" & "crPW_B
 ToolStripStatusLabel3.Text = " backup: not created "
 End If
 Try
-If uFile.Length <> bFile.Length Then
+If uFile.Length <> bFile.Length OrElse My.Computer.FileSystem.ReadAllText(uFile.FullName) <> My.Computer.FileSystem.ReadAllText(bFile.FullName) Then
 ToolStripStatusLabel3.Text = " backup: old "
 Else
 ToolStripStatusLabel3.Text = " backup: uptodate! "
@@ -362,7 +370,7 @@ Public Function AES_Encrypt(ByVal input As String, ByVal pass As String) As Stri
 				AES.Key = hash
 				AES.Mode = Security.Cryptography.CipherMode.ECB
 				Dim DESEncrypter As System.Security.Cryptography.ICryptoTransform = AES.CreateEncryptor
-				Dim Buffer As Byte() = System.Text.ASCIIEncoding.ASCII.GetBytes(input)
+				Dim Buffer As Byte() = System.Text.Encoding.UTF8.GetBytes(input)
 				encrypted = Convert.ToBase64String(DESEncrypter.TransformFinalBlock(Buffer, 0, Buffer.Length))
 				Return encrypted
 		Catch ex As Exception
@@ -381,7 +389,7 @@ Public Function AES_Decrypt(ByVal input As String, ByVal pass As String) As Stri
 			AES.Mode = Security.Cryptography.CipherMode.ECB
 			Dim DESDecrypter As System.Security.Cryptography.ICryptoTransform = AES.CreateDecryptor
 			Dim Buffer As Byte() = Convert.FromBase64String(input)
-			decrypted = System.Text.ASCIIEncoding.ASCII.GetString(DESDecrypter.TransformFinalBlock(Buffer, 0, Buffer.Length))
+			decrypted = System.Text.Encoding.UTF8.GetString(DESDecrypter.TransformFinalBlock(Buffer, 0, Buffer.Length))
 			Return decrypted
 		Catch ex As Exception
 		End Try
@@ -466,6 +474,7 @@ Private Sub ListBox2_DrawItem(sender As Object, e As System.Windows.Forms.DrawIt
 		If isItemSelected Then
 		e.Graphics.FillRectangle(bg, e.Bounds)
 		End If
+		bg.Dispose()
 		Using foreBrush As New SolidBrush(Color.Black)
 		e.Graphics.DrawString(Me.ListBox2.GetItemText(ListBox2.Items.Item(e.Index)), e.Font, foreBrush, e.Bounds)
 		End Using
@@ -568,6 +577,7 @@ Sub savePIN()
 		'AES
 		If pasForm.mode = 1 AndAlso EncodingAES(vpin) = False Then
 			MessageBox.Show("Your pincode, keycolor or encryption-mode is not set correct." & vbNewLine & vbNewLine & "Please try again!", "PMLite - Personal key check.", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+			Exit Sub
 		End If
 
 		usersaved = True
@@ -836,7 +846,7 @@ Private Sub TextBox4_TextChanged(sender As Object, e As EventArgs) Handles TextB
 			Dim findtokens As Integer
 			For Each item In ListBox2.Items
 				findtokens += 1
-				If TextBox4.Text.Count > 2 And item.ToString.ToLower.Contains(TextBox4.Text) Then
+				If TextBox4.Text.Count > 2 And item.ToString.ToLower.Contains(TextBox4.Text.ToLower) Then
 					Try
 						ListBox2.SelectedIndex = findtokens - 1
 					Catch ex As Exception
@@ -982,11 +992,10 @@ If MessageBox.Show("Are you sure you want to change this item?", "Password Manag
 	changeditem = 1
 	Try
 		If ListBox2.Items.Contains(vWebsite) Then
-			ListBox1.Items.Remove(buildString1)
-			ListBox2.Items.Remove(vWebsite)
+			ListBox1.Items.RemoveAt(ListBox2.SelectedIndex)
+			ListBox2.Items.RemoveAt(ListBox2.SelectedIndex)
 			buildstring2 = TextBox1.Text & "#x#" & TextBox2.Text & "*x*" & TextBox3.Text & "@x@"
 			ListBox1.Items.Add(buildstring2)
-			ListBox2.Items.Remove(TextBox1.Text)
 			addItem()
 			usersaved = 0
 			ToolStripStatusLabel2.Text = "Not Saved"

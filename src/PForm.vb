@@ -87,7 +87,7 @@ Public Class PForm
         Dim txtl As Integer = TextBox1.Text.Length
         If txtl > 128 Then
             TextBox1.Text = ""
-        ElseIf txtl < 128 And txtl > 0 Then
+        ElseIf txtl <= 128 And txtl > 0 Then
             ' The label shows how many characters remain. For example, 100 typed gives "28".
             Label9.Text = 128 - txtl
         ElseIf txtl = 0 Then
@@ -102,7 +102,7 @@ Public Class PForm
         Dim txtl As Integer = TextBox2.Text.Length
         If txtl > 128 Then
             TextBox2.Text = ""
-        ElseIf txtl < 128 And txtl > 0 Then
+        ElseIf txtl <= 128 And txtl > 0 Then
             Label10.Text = 128 - txtl
         ElseIf txtl = 0 Then
             Label10.Text = "max 128"

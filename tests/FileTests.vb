@@ -5,7 +5,7 @@ Public Class FileTests
     ''' <summary>Two entries in the list, saved through File > Save with the PIN dialog's current choices.</summary>
     Private Shared Sub SaveTwoEntries(form As PasswordManagerLite.Form1, pin As String)
         AddEntry(form, "a.example.com", "a@example.com", "first")
-        AddEntry(form, "b.example.com", "b@example.com", "second")
+        AddEntry(form, "b.example.com", "b@example.com", "sécond")
         Answer("PIN:" & pin, "OK")
         form.SaveToolStripMenuItem.PerformClick()
     End Sub
@@ -31,7 +31,7 @@ Public Class FileTests
 
                  OpenFile(form, "PIN:1234")
                  Assert.Empty(Seen)
-                 Assert.Equal({"a.example.com#x#a@example.com*x*first@x@", "b.example.com#x#b@example.com*x*second@x@"}, form.ListBox1.Items.Cast(Of String)())
+                 Assert.Equal({"a.example.com#x#a@example.com*x*first@x@", "b.example.com#x#b@example.com*x*sécond@x@"}, form.ListBox1.Items.Cast(Of String)())
                  Assert.Equal({"a.example.com", "b.example.com"}, form.ListBox2.Items.Cast(Of String)())
              End Sub)
     End Sub
@@ -48,7 +48,7 @@ Public Class FileTests
                  OpenFile(form, "PIN:1234")
                  Assert.Empty(Seen)
                  Assert.Equal({"a.example.com", "b.example.com"}, form.ListBox2.Items.Cast(Of String)())
-                 Assert.Equal("b@example.com*x*second@x@", form.ListBox1.Items(1).ToString().Substring(16))
+                 Assert.Equal("b@example.com*x*sécond@x@", form.ListBox1.Items(1).ToString().Substring(16))
 
                  OpenFile(form, "PIN:9999", "OK")
                  Assert.StartsWith(NotCorrect, Seen.Single())
@@ -95,6 +95,12 @@ Public Class FileTests
                  form.SaveToolStripMenuItem.PerformClick()
                  Assert.Equal("Are you sure you want to overwrite the file?", Seen(0))
                  Assert.Equal(2, IO.File.ReadAllLines(StartupFile("crPW.txt")).Length)
+
+                 AddEntry(form, "c.example.com", "c@example.com", "third")
+                 Answer("PIN:1234", "No", "OK")
+                 form.SaveToolStripMenuItem.PerformClick()
+                 Assert.Equal("Not Saved", form.ToolStripStatusLabel2.Text)
+                 Assert.False(form.usersaved)
              End Sub)
     End Sub
 

@@ -83,6 +83,14 @@ Public Class MainWindowTests
                  Assert.Equal({"Are you sure you want to change this item?"}, Seen)
                  Assert.Equal({"a.example.com#x#a@example.com*x*first@x@", "b.example.com#x#b@example.com*x*changed@x@"}, Entries(form))
                  Assert.Equal({"a.example.com", "b.example.com"}, form.ListBox2.Items.Cast(Of String)())
+
+                 ' to a website that the other entry has: both lists keep one line an entry
+                 form.ListBox2.SelectedIndex = 1
+                 form.TextBox1.Text = "a.example.com"
+                 Answer("Yes")
+                 Click(form.Label11)
+                 Assert.Equal({"a.example.com#x#a@example.com*x*first@x@", "a.example.com#x#b@example.com*x*changed@x@"}, Entries(form))
+                 Assert.Equal({"a.example.com", "a.example.com"}, form.ListBox2.Items.Cast(Of String)())
              End Sub)
     End Sub
 

@@ -145,6 +145,11 @@ Public Class ProgramTests
                                    TypeText(field.Item2)
                                Next
                                ClickAt(main, MainSize, 121, 206)
+                               ' Yes, then Cancel in the PIN dialog: the program stays, and X asks again
+                               ClickAt(main, MainSize, 293, 10)
+                               PressKey(FindWindow("Save changes\?"), "y")
+                               ClickAt(FindWindow("^Password Manager Lite$"), PinSize, 186, 403)
+                               Assert.False(program.Process.WaitForExit(2000))
                                ClickAt(main, MainSize, 293, 10)
                                PressKey(FindWindow("Save changes\?"), "y")
                                Dim pinDialog = FindWindow("^Password Manager Lite$")
