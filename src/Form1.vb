@@ -682,7 +682,6 @@ End Sub
 'saves and/or loads the app_setting.ini file and calls for them in the program
 Private Function load_app_settings_from_ini() As Boolean
 	Static settingLine As Integer
-	Dim b2_Bol As Boolean = 1
 	Try
 		If My.Computer.FileSystem.FileExists(Application.StartupPath & "\" & "app_setting.ini") Then
 			'load
@@ -710,7 +709,7 @@ Private Function load_app_settings_from_ini() As Boolean
 						Case 3
 							ShowInTaskbar = line
 							Select Case CBool(line)
-								Case b2_Bol
+								Case True
 									WindowToolStripMenuItem.Checked = 1
 									ShowInTaskbar = 1
 								Case False
@@ -720,7 +719,7 @@ Private Function load_app_settings_from_ini() As Boolean
 						Case 4
 						sb_Bol = CBool(line)
 						Select Case sb_Bol
-							Case b2_Bol
+							Case True
 								FixedToScreenboundaryToolStripMenuItem.Checked = 1
 								chk_boundary()
 							Case False
@@ -732,7 +731,7 @@ Private Function load_app_settings_from_ini() As Boolean
 
 						Case 6
 							Select Case CBool(line)
-								Case b2_Bol
+								Case True
 									AutoCloseApplicationToolStripMenuItem.Checked = 1
 									tmr_autoclose.Enabled = 1
 									timx4 = 1
@@ -881,9 +880,8 @@ Public Sub chk_boundary()
 	If Me.Top >= (Screen.PrimaryScreen.Bounds.Height - Me.Height) Then Me.Top = (Screen.PrimaryScreen.Bounds.Height - Me.Height)
 End Sub
 Private Sub FixedToScreenboundaryToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles FixedToScreenboundaryToolStripMenuItem.Click
-	Dim b2_Bol As Boolean = 1
 	Select Case FixedToScreenboundaryToolStripMenuItem.Checked
-		Case b2_Bol
+		Case True
 			FixedToScreenboundaryToolStripMenuItem.Checked = 0
 			sb_Bol = 0
 		Case Else
@@ -893,9 +891,8 @@ Private Sub FixedToScreenboundaryToolStripMenuItem_Click(sender As Object, e As 
 	End Select
 End Sub
 Private Sub WindowToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles WindowToolStripMenuItem.Click
-	Dim b2_Bol As Boolean = 1
 	Select Case WindowToolStripMenuItem.Checked
-		Case b2_Bol
+		Case True
 			WindowToolStripMenuItem.Checked = 0
 			ShowInTaskbar = Nothing
 		Case Else
