@@ -526,7 +526,6 @@ If vpin = Nothing And pasForm.pressedCancel = 0 Then GoTo ende
 		MessageBox.Show("Your pincode, keycolor or encryption-mode is not set correct." & vbNewLine & vbNewLine & "Please try again!", "PMLite - Personal key check.", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 	End If
 
-1:
 	SaveToolStripMenuItem.Enabled = 1
 	BackupMyEncryptedFileToolStripMenuItem.Enabled = 1
 	Try
@@ -686,7 +685,6 @@ Private Function load_app_settings_from_ini() As Boolean
 		If My.Computer.FileSystem.FileExists(Application.StartupPath & "\" & "app_setting.ini") Then
 			'load
 			Try
-				Dim readFile = My.Computer.FileSystem.ReadAllText(Application.StartupPath & "\" & "app_setting.ini")
 				For Each line As String In System.IO.File.ReadAllLines(Application.StartupPath & "\" & "app_setting.ini")
 				settingLine += 1
 					Select Case settingLine
@@ -768,7 +766,6 @@ Private Function load_app_settings_from_ini() As Boolean
 			Catch ex As Exception
 			End Try
 		Else
-			Dim oneColor As Boolean = My.Computer.FileSystem.FileExists(Application.StartupPath & "\" & "app_setting.ini")
 			'not any files present, do nothing, create file on save
 		End If
 	Catch ex As Exception
@@ -853,7 +850,6 @@ Private Sub TextBox4_TextChanged(sender As Object, e As EventArgs) Handles TextB
 					Exit For
 				End If
 			Next
-			findtokens = 0
 		Catch ex As Exception
 		End Try
 	End If
