@@ -165,22 +165,22 @@ End Function
 
 'Function fills textboxes with items from listbox1.
 Sub filterContent()
-	Dim ProgramArray As String = ListBox1.SelectedItem
-	Dim ProgramArrayCut As String = ProgramArray.Remove(0, ProgramArray.IndexOf("#x#"))
-	Dim ProgramArrayCutr As String = ProgramArray.Remove(ProgramArray.IndexOf("#x#"), ProgramArrayCut.Count)
+	Dim entry As String = ListBox1.SelectedItem
+	Dim afterWebsite As String = entry.Remove(0, entry.IndexOf("#x#"))
+	Dim website As String = entry.Remove(entry.IndexOf("#x#"), afterWebsite.Count)
 	TextBox1.Text = ""
-	TextBox1.Text = ProgramArrayCutr
+	TextBox1.Text = website
 	
-		Dim ProgramArMy = ProgramArrayCut.Remove(ProgramArrayCut.IndexOf("#x#"), 3)
-		Dim ProgramArrayCut2 As String = ProgramArMy.Remove(0, ProgramArMy.IndexOf("*x*"))
-		Dim ProgramArrayCutr2 As String = ProgramArMy.Remove(ProgramArMy.IndexOf("*x*"), ProgramArrayCut2.Count)
+		Dim emailAndPassword = afterWebsite.Remove(afterWebsite.IndexOf("#x#"), 3)
+		Dim afterEmail As String = emailAndPassword.Remove(0, emailAndPassword.IndexOf("*x*"))
+		Dim email As String = emailAndPassword.Remove(emailAndPassword.IndexOf("*x*"), afterEmail.Count)
 		TextBox2.Text = ""
-		TextBox2.Text = ProgramArrayCutr2
+		TextBox2.Text = email
 		
-		Dim ProgramArMy2 = ProgramArrayCut2.Remove(ProgramArrayCut2.IndexOf("*x*"), 3)
-		Dim ProgramArMy2r = ProgramArMy2.Remove(ProgramArMy2.IndexOf("@x@"), 3)
+		Dim passwordAndMark = afterEmail.Remove(afterEmail.IndexOf("*x*"), 3)
+		Dim password = passwordAndMark.Remove(passwordAndMark.IndexOf("@x@"), 3)
 		TextBox3.Text = ""
-		TextBox3.Text = ProgramArMy2r
+		TextBox3.Text = password
 End Sub
 Private Sub Button2_Click(sender As Object, e As EventArgs)
 End Sub
@@ -300,10 +300,10 @@ Private Function Decoding3DES(pin As String) As Boolean
 				Next
 
 				'fill listbox2 with website address only
-				For Each BindWebsite As String In ListBox1.Items
-					Dim cutWebsite As String = BindWebsite.Remove(0, BindWebsite.IndexOf("#x#"))
-					Dim plainWebsite As String = BindWebsite.Remove(BindWebsite.IndexOf("#x#"), cutWebsite.Count)
-					ListBox2.Items.Add(plainWebsite)
+				For Each entry As String In ListBox1.Items
+					Dim afterWebsite As String = entry.Remove(0, entry.IndexOf("#x#"))
+					Dim website As String = entry.Remove(entry.IndexOf("#x#"), afterWebsite.Count)
+					ListBox2.Items.Add(website)
 				Next
 				Return True
 			Catch ex As Exception
@@ -337,10 +337,10 @@ Private Function DecodingAES(pin As String) As Boolean
 			Next
 
 			'fill listbox2 with website address only
-			For Each BindWebsite As String In ListBox1.Items
-				Dim cutWebsite As String = BindWebsite.Remove(0, BindWebsite.IndexOf("#x#"))
-				Dim plainWebsite As String = BindWebsite.Remove(BindWebsite.IndexOf("#x#"), cutWebsite.Count)
-				ListBox2.Items.Add(plainWebsite)
+			For Each entry As String In ListBox1.Items
+				Dim afterWebsite As String = entry.Remove(0, entry.IndexOf("#x#"))
+				Dim website As String = entry.Remove(entry.IndexOf("#x#"), afterWebsite.Count)
+				ListBox2.Items.Add(website)
 			Next
 
 			Return True
