@@ -109,20 +109,20 @@ Public Class PForm
         End If
     End Sub
     ''' <summary>
-    ''' tc indexes the eight colours 0 to 7 in the same order as k1 to k8. setColorAndImages depends
-    ''' on that order.
+    ''' colorIndex numbers the eight colours 0 to 7 in the same order as k1 to k8. setColorAndImages
+    ''' depends on that order.
     ''' </summary>
-    Public tc As Integer = 0
+    Public colorIndex As Integer = 0
     ''' <summary>
     ''' One GenPForm instance is created with this form and reused by every link click.
     ''' </summary>
     Public kform As GenPForm = New GenPForm()
     ''' <summary>
-    ''' This sets Form1.myKey, the label and the preview image from tc. The colour strings must
+    ''' This sets Form1.myKey, the label and the preview image from colorIndex. The colour strings must
     ''' match those set by the k1 to k8 click handlers.
     ''' </summary>
     Sub setColorAndImages()
-        Select Case tc
+        Select Case colorIndex
             Case 0
                 Form1.myKey = "red"
                 Label6.Text = "red"
@@ -161,10 +161,10 @@ Public Class PForm
     ''' The right arrow steps forward and wraps from 7 to 0.
     ''' </summary>
     Private Sub Label5_MouseDown(sender As Object, e As MouseEventArgs) Handles Label5.MouseDown
-        If tc = 7 Then
-            tc = 0
+        If colorIndex = 7 Then
+            colorIndex = 0
         Else
-            tc += 1
+            colorIndex += 1
         End If
         setColorAndImages()
     End Sub
@@ -172,10 +172,10 @@ Public Class PForm
     ''' The left arrow steps back and wraps from 0 to 7.
     ''' </summary>
     Private Sub Label7_MouseDown(sender As Object, e As MouseEventArgs) Handles Label7.MouseDown
-        If tc = 0 Then
-            tc = 7
+        If colorIndex = 0 Then
+            colorIndex = 7
         Else
-            tc -= 1
+            colorIndex -= 1
         End If
         setColorAndImages()
     End Sub
@@ -224,8 +224,8 @@ Public Class PForm
 
     ''' <summary>
     ''' Each swatch handler highlights only its own box and clears the other seven. The designer
-    ''' starts with k1 highlighted, which matches the red default. These handlers do not change tc,
-    ''' so the arrows keep stepping from their own last index.
+    ''' starts with k1 highlighted, which matches the red default. These handlers do not change
+    ''' colorIndex, so the arrows keep stepping from their own last index.
     ''' </summary>
     Private Sub k1_Click(sender As Object, e As EventArgs) Handles k1.Click
         k1.BorderStyle = BorderStyle.FixedSingle
