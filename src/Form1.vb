@@ -369,9 +369,9 @@ Public Function AES_Encrypt(ByVal input As String, ByVal pass As String) As Stri
 				Array.Copy(temp, 0, hash, 15, 16)
 				AES.Key = hash
 				AES.Mode = Security.Cryptography.CipherMode.ECB
-				Dim DESEncrypter As System.Security.Cryptography.ICryptoTransform = AES.CreateEncryptor
+				Dim AESEncrypter As System.Security.Cryptography.ICryptoTransform = AES.CreateEncryptor
 				Dim Buffer As Byte() = System.Text.Encoding.UTF8.GetBytes(input)
-				encrypted = Convert.ToBase64String(DESEncrypter.TransformFinalBlock(Buffer, 0, Buffer.Length))
+				encrypted = Convert.ToBase64String(AESEncrypter.TransformFinalBlock(Buffer, 0, Buffer.Length))
 				Return encrypted
 		Catch ex As Exception
 		End Try
@@ -387,9 +387,9 @@ Public Function AES_Decrypt(ByVal input As String, ByVal pass As String) As Stri
 			Array.Copy(temp, 0, hash, 15, 16)
 			AES.Key = hash
 			AES.Mode = Security.Cryptography.CipherMode.ECB
-			Dim DESDecrypter As System.Security.Cryptography.ICryptoTransform = AES.CreateDecryptor
+			Dim AESDecrypter As System.Security.Cryptography.ICryptoTransform = AES.CreateDecryptor
 			Dim Buffer As Byte() = Convert.FromBase64String(input)
-			decrypted = System.Text.Encoding.UTF8.GetString(DESDecrypter.TransformFinalBlock(Buffer, 0, Buffer.Length))
+			decrypted = System.Text.Encoding.UTF8.GetString(AESDecrypter.TransformFinalBlock(Buffer, 0, Buffer.Length))
 			Return decrypted
 		Catch ex As Exception
 		End Try
@@ -839,12 +839,12 @@ End Sub
 Private Sub TextBox4_TextChanged(sender As Object, e As EventArgs) Handles TextBox4.TextChanged
 	If ListBox2.Items.Count <> 0 Then
 		Try
-			Dim findtokens As Integer
+			Dim itemNumber As Integer
 			For Each item In ListBox2.Items
-				findtokens += 1
+				itemNumber += 1
 				If TextBox4.Text.Count > 2 And item.ToString.ToLower.Contains(TextBox4.Text.ToLower) Then
 					Try
-						ListBox2.SelectedIndex = findtokens - 1
+						ListBox2.SelectedIndex = itemNumber - 1
 					Catch ex As Exception
 					End Try
 					Exit For
@@ -1003,8 +1003,8 @@ If CStr(ListBox2.SelectedItem) = "" Then
 MessageBox.Show("Select item from website list to remove.", "Password Manager Lite - Delete item.", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
 Exit Sub
 End If
-Dim modus As MsgBoxResult = MessageBox.Show("Delete '" & ListBox2.SelectedItem.ToString & "' entry?", "Password Manager Lite - Remove current item?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
-Select Case modus
+Dim answer As MsgBoxResult = MessageBox.Show("Delete '" & ListBox2.SelectedItem.ToString & "' entry?", "Password Manager Lite - Remove current item?", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
+Select Case answer
 Case MsgBoxResult.Yes
 changeditem = 1
 ListBox1.Items.RemoveAt(ListBox2.SelectedIndex)
