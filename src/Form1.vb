@@ -5,7 +5,7 @@ Public buildString1 As String
 Public Item_Counter As Long = 0
 Public checkclosingBol As Boolean = 0
 Public changeditem As Boolean = 0
-Public bP As Integer = 0
+Public revealClicks As Integer = 0
 Public vpin As String
 Public savepinresult As Boolean = 0
 Public buildstring2 As String
@@ -16,13 +16,13 @@ Public usersaved As Boolean = 0
 Public myKey As String = "red"
 Public clear_clipboard_on_exit As Boolean = 0
 Public eraseClipboard As Boolean = 0
-Public timX2 As Integer = 0
+Public clearClipboardClicks As Integer = 0
 Public timX3 As Integer = 0
-Public timx4 As Integer = 1
+Public autoCloseClicks As Integer = 1
 Public pasForm As New PForm
 Public iform As New inForm
 Public gform As New GenPForm
-Public uDTR As New UpdateClass
+Public updater As New UpdateClass
 Public sb_Bol As Boolean = 1
 Public timetoclose As Boolean = 0
 Public autoclose_app As Boolean = 1
@@ -129,8 +129,8 @@ Label4.Left = Label14.Left + Label14.Width + 5
 		End
 	End If
 
-	uDTR.delete_downloaded_installation_packages()
-	uDTR.getupdate()
+	updater.delete_downloaded_installation_packages()
+	updater.getupdate()
 	
 	Try
 	ListBox1.SelectedIndex = 0
@@ -440,15 +440,15 @@ Private Sub LinkLabel1_LinkClicked(sender As System.Object, e As System.Windows.
 System.Diagnostics.Process.Start("explorer", "https://www.talbetor.example/")
 End Sub
 Private Sub LinkLabel2_LinkClicked(sender As System.Object, e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LinkLabel2.LinkClicked
-bP += 1
-Select Case bP
+revealClicks += 1
+Select Case revealClicks
 Case 1
 LinkLabel2.Text = "***"
 TextBox3.PasswordChar = ""
 Case 2
 LinkLabel2.Text = "123"
 TextBox3.PasswordChar = "*"
-bP = 0
+revealClicks = 0
 End Select
 End Sub
 Private Sub ListBox2_DoubleClick(sender As Object, e As System.EventArgs) Handles ListBox2.DoubleClick
@@ -657,8 +657,8 @@ Private Sub ExitToolStripMenuItem_Click(sender As System.Object, e As System.Eve
 End Sub
 
 Private Sub ClearClipboardOnExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ClearClipboardOnExitToolStripMenuItem.Click
-timX2 += 1
-	Select Case timX2
+clearClipboardClicks += 1
+	Select Case clearClipboardClicks
 		Case 1
 			ToolStripStatusLabel4.Text = "ClearOnExit"
 			ClearClipboardOnExitToolStripMenuItem.Checked = 1
@@ -669,7 +669,7 @@ timX2 += 1
 			ClearClipboardOnExitToolStripMenuItem.Checked = 0
 			eraseClipboard = 0
 			clear_clipboard_on_exit = 0
-			timX2 = 0
+			clearClipboardClicks = 0
     End Select
 End Sub
 
@@ -697,12 +697,12 @@ Private Function load_app_settings_from_ini() As Boolean
 								ToolStripStatusLabel4.Text = "ClearOnExit"
 								ClearClipboardOnExitToolStripMenuItem.Checked = 1
 								eraseClipboard = 1
-								timX2 = 1
+								clearClipboardClicks = 1
 							ElseIf clear_clipboard_on_exit = False Then
 								ToolStripStatusLabel4.Text = ""
 								ClearClipboardOnExitToolStripMenuItem.Checked = 0
 								eraseClipboard = 0
-								timX2 = 0
+								clearClipboardClicks = 0
 							End If
 						Case 3
 							ShowInTaskbar = line
@@ -732,14 +732,14 @@ Private Function load_app_settings_from_ini() As Boolean
 								Case True
 									AutoCloseApplicationToolStripMenuItem.Checked = 1
 									tmr_autoclose.Enabled = 1
-									timx4 = 1
+									autoCloseClicks = 1
 								Case False
 									AutoCloseApplicationToolStripMenuItem.Checked = 0
 									tmr_autoclose.Enabled = 0
 									m = 9
 									s = 59
 									Label7.Text = ""
-									timx4 = 0
+									autoCloseClicks = 0
 							End Select
 
 						Case 7
@@ -940,8 +940,8 @@ End If
 End Sub
 
 Private Sub AutoCloseApplicationToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AutoCloseApplicationToolStripMenuItem.Click
-timx4 += 1
-Select Case timx4
+autoCloseClicks += 1
+Select Case autoCloseClicks
 Case 1
 MessageBox.Show("When the option Auto-Close is on, you can't save changes.", "Password Manager Lite - Auto-Close", MessageBoxButtons.OK, MessageBoxIcon.Information)
 AutoCloseApplicationToolStripMenuItem.Checked = 1
@@ -949,7 +949,7 @@ tmr_autoclose.Enabled = 1
 Case 2
 AutoCloseApplicationToolStripMenuItem.Checked = 0
 tmr_autoclose.Enabled = 0
-timx4 = 0
+autoCloseClicks = 0
 End Select
 End Sub
 Private Sub Button1_MouseLeave(sender As Object, e As EventArgs) Handles Label14.MouseLeave, Label13.MouseLeave, Label12.MouseLeave, Label11.MouseLeave, Label10.MouseLeave, Label9.MouseLeave
